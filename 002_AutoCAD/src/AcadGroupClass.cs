@@ -86,5 +86,11 @@ namespace AutoCAD
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(14)]
 		public virtual new extern void Update();
+
+		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+		public virtual extern void add_Modified([In] IAcadObjectEvents_ModifiedEventHandler handler);
+
+		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+		public virtual extern void remove_Modified([In] IAcadObjectEvents_ModifiedEventHandler handler);
 	}
 }

@@ -65,5 +65,11 @@ namespace AutoCAD
 		[DispId(2)]
 		[return:MarshalAs(UnmanagedType.Interface)]
 		public virtual new extern AcadGroup Add ( [In, MarshalAs(UnmanagedType.BStr)] string Name );
+
+		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+		public virtual extern void add_Modified([In] IAcadObjectEvents_ModifiedEventHandler handler);
+
+		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+		public virtual extern void remove_Modified([In] IAcadObjectEvents_ModifiedEventHandler handler);
 	}
 }

@@ -156,5 +156,11 @@ namespace AutoCAD
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(18)]
 		public virtual new extern void Evaluate();
+
+		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+		public virtual extern void add_Modified([In] IAcadObjectEvents_ModifiedEventHandler handler);
+
+		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+		public virtual extern void remove_Modified([In] IAcadObjectEvents_ModifiedEventHandler handler);
 	}
 }

@@ -150,5 +150,11 @@ namespace AutoCAD
         [global::System.Runtime.InteropServices.DispIdAttribute(1298)]
         [return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.Struct)]
         public virtual extern System.Object IntersectWith([global::System.Runtime.InteropServices.InAttribute()] [global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.IDispatch)] System.Object IntersectObject, [global::System.Runtime.InteropServices.InAttribute()] AcExtendOption option);
+
+        [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType=global::System.Runtime.CompilerServices.MethodCodeType.Runtime)]
+        public virtual extern void add_Modified([global::System.Runtime.InteropServices.InAttribute()] IAcadObjectEvents_ModifiedEventHandler handler);
+
+        [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType=global::System.Runtime.CompilerServices.MethodCodeType.Runtime)]
+        public virtual extern void remove_Modified([global::System.Runtime.InteropServices.InAttribute()] IAcadObjectEvents_ModifiedEventHandler handler);
     }
 }

@@ -209,5 +209,11 @@ namespace AutoCAD
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [global::System.Runtime.InteropServices.DispIdAttribute(25)]
         public virtual extern void Reverse();
+
+        [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType=global::System.Runtime.CompilerServices.MethodCodeType.Runtime)]
+        public virtual extern void add_Modified([global::System.Runtime.InteropServices.InAttribute()] IAcadObjectEvents_ModifiedEventHandler handler);
+
+        [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType=global::System.Runtime.CompilerServices.MethodCodeType.Runtime)]
+        public virtual extern void remove_Modified([global::System.Runtime.InteropServices.InAttribute()] IAcadObjectEvents_ModifiedEventHandler handler);
     }
 }

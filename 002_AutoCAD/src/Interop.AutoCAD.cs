@@ -265,8 +265,31 @@ namespace AutoCAD {
       /// cleanup does not run a second time from the garbage collector.
       /// </summary>
       public void Dispose() {
-         this.Finalize();
+         typeof(IAcadObjectEvents_EventProvider).GetMethod("Finalize", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance).Invoke(this, null);
          System.GC.SuppressFinalize(this);
+      }
+
+      /// <summary>
+      /// Unadvises every sink still advised and releases the connection point. A failure here is
+      /// swallowed, because the finalizer thread must not throw.
+      /// </summary>
+      ~IAcadObjectEvents_EventProvider() {
+         System.Threading.Monitor.Enter(this);
+         try {
+            if (m_ConnectionPoint != null) {
+               int aLen = m_aEventSinkHelpers.Count;
+               for(int ii=0; ii < aLen; ii++) {
+                  IAcadObjectEvents_SinkHelper sinkHelper = (IAcadObjectEvents_SinkHelper)m_aEventSinkHelpers[ii];
+                  m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+               }
+               System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+               m_ConnectionPoint = null;
+               m_aEventSinkHelpers = null;
+            }
+         } catch (Exception) {
+         } finally {
+            System.Threading.Monitor.Exit(this);
+         }
       }
 
       private void Init() {

@@ -1165,8 +1165,29 @@ namespace AutoCAD {
         }
         
         public void Dispose() {
-            this.Finalize();
+            typeof(_DAcadApplicationEvents_EventProvider).GetMethod("Finalize", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance).Invoke(this, null);
             System.GC.SuppressFinalize(this);
+        }
+        
+        ~_DAcadApplicationEvents_EventProvider() {
+            System.Threading.Monitor.Enter(this);
+            try {
+                if ((m_ConnectionPoint != null)) {
+                    int lastElement = m_aEventSinkHelpers.Count;
+                    for (int matchedElement = 0; (matchedElement < lastElement); matchedElement = (matchedElement + 1)) {
+                        AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = ((AutoCAD._DAcadApplicationEvents_SinkHelper)(m_aEventSinkHelpers[matchedElement]));
+                        m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
+                    }
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                    m_ConnectionPoint = null;
+                    m_aEventSinkHelpers = null;
+                }
+            }
+            catch (System.Exception) {
+            }
+            finally {
+                System.Threading.Monitor.Exit(this);
+            }
         }
     }
 }

@@ -33,6 +33,32 @@ namespace AutoCAD
         }
 
         /// <summary>
+        /// Unadvises every helper still advised, for any event, and releases the connection point.
+        /// A failure here is swallowed, because the finalizer thread must not throw.
+        /// </summary>
+        ~_DAcadDocumentEvents_EventProvider()
+        {
+            lock (this)
+            {
+                try
+                {
+                    if (m_ConnectionPoint == null)
+                        return;
+
+                    foreach (_DAcadDocumentEvents_SinkHelper helper in m_aEventSinkHelpers)
+                        m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                    m_ConnectionPoint = null;
+                    m_aEventSinkHelpers = null;
+                }
+                catch (System.Exception)
+                {
+                }
+            }
+        }
+
+        /// <summary>
         /// Looks up the document's event connection point and starts an empty helper list. Every
         /// add accessor calls this whenever m_ConnectionPoint is null: on the first subscription,
         /// and again after the last helper was removed and the connection point was released.
