@@ -1,0 +1,4 @@
+'功能：输入图纸密码的对话框
+Public Class CDLLpassword
+
+End Class
