@@ -14,8 +14,8 @@ namespace AutoCAD {
    public interface IAcadApplication { }
    public interface IAcadAcCmColor { }
 
-   public interface AcadObject : IAcadObject, IAcadObjectEvents_Event { }
-   public interface AcadEntity : IAcadEntity, IAcadObjectEvents_Event { }
+   public interface AcadObject : IAcadObject { }
+   public interface AcadEntity : IAcadEntity { }
    [CoClass(typeof(AcadSolidClass))]
    public interface AcadSolid : IAcadSolid, IAcadObjectEvents_Event { }
    [CoClass(typeof(AcadSplineClass))]
