@@ -6,16 +6,28 @@ using Xunit;
 
 namespace AutoCAD.Tests
 {
-    public class EventProviderTests
+    public class EventProviderTests : IDisposable
     {
         private readonly AcadStandIn acad = new AcadStandIn();
         private readonly List<string> calls = new List<string>();
+        private readonly List<IDisposable> providers = new List<IDisposable>();
 
         /// <summary>The provider the runtime creates for the _Event interface T.</summary>
         private T Provider<T>()
         {
             ComEventInterfaceAttribute attribute = (ComEventInterfaceAttribute)Attribute.GetCustomAttribute(typeof(T), typeof(ComEventInterfaceAttribute));
-            return (T)Activator.CreateInstance(attribute.EventProvider, acad);
+            T provider = (T)Activator.CreateInstance(attribute.EventProvider, acad);
+            providers.Add((IDisposable)provider);
+            return provider;
+        }
+
+        /// <summary>
+        /// Mono, unlike .NET, may release a COM wrapper before a provider's Finalize reaches it, so
+        /// no provider is left to the finalizer with sinks still advised.
+        /// </summary>
+        public void Dispose()
+        {
+            providers.ForEach(provider => provider.Dispose());
         }
 
         [Fact]

@@ -25,7 +25,9 @@ namespace AutoCAD.StandIn
                 points[riid] = point = new AcadConnectionPoint(this, riid);
             // The providers release the connection point with Marshal.ReleaseComObject, which takes
             // only a real COM object: hand out the managed one wrapped as such.
-            ppCP = (IConnectionPoint)Marshal.GetTypedObjectForIUnknown(Marshal.GetIUnknownForObject(point), typeof(ComConnectionPoint));
+            IntPtr unknown = Marshal.GetIUnknownForObject(point);
+            ppCP = (IConnectionPoint)Marshal.GetTypedObjectForIUnknown(unknown, typeof(ComConnectionPoint));
+            Marshal.Release(unknown);
         }
 
         public void EnumConnectionPoints(out IEnumConnectionPoints ppEnum)
