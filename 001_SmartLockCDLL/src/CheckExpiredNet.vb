@@ -22,7 +22,6 @@ Partial Module CheckExpired
     Public Function GetHtml2(ByVal url As String) As String
         Try
             Dim req As WebRequest = WebRequest.Create(url)
-            req.Timeout = 10000
             Dim res As WebResponse = req.GetResponse()
             Dim sr As New StreamReader(res.GetResponseStream())
             GetHtml2 = sr.ReadToEnd()

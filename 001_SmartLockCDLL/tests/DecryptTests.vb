@@ -2,7 +2,6 @@ Imports System.IO
 Imports System.Net
 Imports System.Security.Cryptography
 Imports System.Text
-Imports System.Windows.Forms
 Imports TimePage
 
 Public Class DecryptTests
