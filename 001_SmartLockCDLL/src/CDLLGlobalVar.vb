@@ -17,10 +17,11 @@ Module CDLLGlobalVar
             Dim buf() As Byte, BufLen As Long
             Dim n As Long
             BufLen = fs.Length
-            fs.SetLength(0)
+            fs.Seek(0, SeekOrigin.Begin)
             For n = 0 To BufLen
                 fs.WriteByte(0)
             Next
+            fs.Flush(True)
             fs.Close()
             My.Computer.FileSystem.DeleteFile(filename)
         Catch e As Exception
@@ -30,7 +31,7 @@ Module CDLLGlobalVar
     Public Function readRegStr(ByVal item As String) As String
         Dim reg As RegistryKey
         reg = Registry.LocalMachine
-        Dim Root As RegistryKey = Registry.CurrentUser
+        Dim Root As RegistryKey = reg
         Dim Software As RegistryKey
         Dim regKey As RegistryKey
 

@@ -59,6 +59,9 @@ Module CFileDecryptCommon
             dest.Close()
             src.Close()
         Catch e As Exception
+            dest.Close()
+            src.Close()
+            killFile(fileOut)
             MsgBox("密码错误[303]。")
             Return False
         End Try

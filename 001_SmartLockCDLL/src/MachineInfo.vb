@@ -84,8 +84,12 @@ Partial Module MachineInfo
         Next
         MsgBox(strPro)
         '记录信息
-        FileOpen(1, "e:\1\HardInfo.txt", OpenMode.Append)
-        Print(1, strPro)
-        FileClose(1)
+        Try
+            FileOpen(1, "e:\1\HardInfo.txt", OpenMode.Append)
+            Print(1, strPro)
+            FileClose(1)
+        Catch e As Exception
+            MsgBox("记录硬件信息错误" & vbCrLf & e.Message)
+        End Try
     End Sub
 End Module

@@ -43,6 +43,9 @@ Public Class DecryptTests
 
         Assert.False(r.Ok)
         Assert.Equal({"密码错误[303]。"}, r.Messages)
+        '解密失败后图纸不再被占用，也不留下解密了一半的文件
+        File.Open(fileIn, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
+        Assert.False(File.Exists(r.FileOut))
     End Sub
 
     <Fact>
