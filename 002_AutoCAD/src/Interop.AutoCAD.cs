@@ -298,7 +298,7 @@ namespace AutoCAD {
          // FindConnectionPoint returns the event interface's connection point. Every sink for
          // Modified is advised on this one connection point.
          m_ConnectionPointContainer.FindConnectionPoint(ref eventID, out aCP);
-         m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)aCP;
+         m_ConnectionPoint = aCP;
          m_aEventSinkHelpers = new System.Collections.ArrayList();
       }
       
@@ -321,7 +321,7 @@ namespace AutoCAD {
             int aCookie = 0;
             // A new sink is advised for every handler. COM then calls each sink separately, and
             // the cookie it returns is kept on the sink for the later Unadvise.
-            m_ConnectionPoint.Advise((object)aSinkHelper, out aCookie);
+            m_ConnectionPoint.Advise(aSinkHelper, out aCookie);
             aSinkHelper.m_dwCookie = aCookie;
             // The delegate is stored after Advise succeeds. If Advise throws, the sink is never
             // added to the list.

@@ -29,7 +29,7 @@ namespace AutoCAD {
                         76,
                         30});
             m_ConnectionPointContainer.FindConnectionPoint(ref IID__DAcadApplicationEvents, out tempConnectionPoint);
-            m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(tempConnectionPoint));
+            m_ConnectionPoint = tempConnectionPoint;
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         
@@ -40,9 +40,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_SysVarChangedDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -89,9 +89,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_NewDrawingDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -138,9 +138,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_AppActivateDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -187,9 +187,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_AppDeactivateDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -236,9 +236,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_WindowMovedOrResizedDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -285,9 +285,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_BeginModalDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -334,9 +334,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_EndModalDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -383,9 +383,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_BeginQuitDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -432,9 +432,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_BeginFileDropDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -481,9 +481,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_ARXLoadedDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -530,9 +530,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_ARXUnloadedDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -579,9 +579,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_BeginPlotDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -628,9 +628,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_EndPlotDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -677,9 +677,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_BeginSaveDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -726,9 +726,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_EndSaveDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -775,9 +775,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_BeginOpenDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -824,9 +824,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_EndOpenDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -873,9 +873,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_BeginCommandDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -922,9 +922,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_EndCommandDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -971,9 +971,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_BeginLispDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -1020,9 +1020,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_EndLispDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -1069,9 +1069,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_LispCancelledDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }
@@ -1118,9 +1118,9 @@ namespace AutoCAD {
                     Init();
                 }
                 AutoCAD._DAcadApplicationEvents_SinkHelper aEventSinkHelper = new AutoCAD._DAcadApplicationEvents_SinkHelper();
-                int aUnusedCookieGeneric = 0;
-                m_ConnectionPoint.Advise(aEventSinkHelper, out aUnusedCookieGeneric);
-                aEventSinkHelper.m_dwCookie = aUnusedCookieGeneric;
+                int aCookie = 0;
+                m_ConnectionPoint.Advise(aEventSinkHelper, out aCookie);
+                aEventSinkHelper.m_dwCookie = aCookie;
                 aEventSinkHelper.m_WindowChangedDelegate = handler;
                 m_aEventSinkHelpers.Add(aEventSinkHelper);
             }

@@ -77,7 +77,7 @@ namespace AutoCAD
             // is assigned, so the next add calls Init again.
             m_ConnectionPointContainer.FindConnectionPoint(ref _GUID, out pConnectionPoint);
 
-            m_ConnectionPoint = (IConnectionPoint)pConnectionPoint;
+            m_ConnectionPoint = pConnectionPoint;
 
             // A fresh list pairs with the fresh connection point. The remove path nulls both
             // together, so no helper outlives the connection point it was advised on.
