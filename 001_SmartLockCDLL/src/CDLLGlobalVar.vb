@@ -14,7 +14,7 @@ Module CDLLGlobalVar
     Public Sub killFile(ByVal filename As String)
         Try
             Dim fs As New FileStream(filename, FileMode.OpenOrCreate, FileAccess.Write)
-            Dim buf() As Byte, BufLen As Long
+            Dim BufLen As Long
             Dim n As Long
             BufLen = fs.Length
             fs.Seek(0, SeekOrigin.Begin)

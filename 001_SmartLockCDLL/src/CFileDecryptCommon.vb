@@ -6,10 +6,7 @@ Module CFileDecryptCommon
     Public Function do_fileDecrypt2(ByVal password As String, _
                             ByVal fileIn As String, _
                             ByVal fileOut As String) As Boolean
-        Dim fileoutfath As String
         Dim TdesKey() As Byte, TdesIV() As Byte
-        Dim res As Boolean = False
-        fileoutfath = Path.GetFileNameWithoutExtension(fileIn)
 
         Dim TmpBytes() As Byte
         Dim szPassword() As Byte = System.Text.Encoding.ASCII.GetBytes(password)
@@ -43,8 +40,8 @@ Module CFileDecryptCommon
             des.CreateDecryptor(TdesKey, TdesIV), _
             CryptoStreamMode.Write)
             ' Read from the encrypted file, decrypt it, and write it to dest.
-            src.Seek(544, SeekOrigin.Begin)
-            Totalbytes = 544
+            src.Seek(HeaderLength, SeekOrigin.Begin)
+            Totalbytes = HeaderLength
             While (Totalbytes < bytes)
                 byteCount = src.Read(buf, 0, 1024)
                 decStream.Write(buf, 0, byteCount)
